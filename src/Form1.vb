@@ -37,9 +37,8 @@ Public Class Form1
             dt.ReadXml(currentFile.FullName)
 
             UltraGrid1.DataSource = dt
-            ' Replace swaps every "Data_" in the full path, folder names included, so
-            ' C:\x\Data_A.xml expects C:\x\Layout_A.xml.
-            UltraGrid1.DisplayLayout.LoadFromXml(Replace(currentFile.FullName, "Data_", "Layout_"), Infragistics.Win.UltraWinGrid.PropertyCategories.All)
+            ' The layout stands beside its data file: C:\x\Data_A.xml expects C:\x\Layout_A.xml.
+            UltraGrid1.DisplayLayout.LoadFromXml(Path.Combine(currentFile.DirectoryName, Replace(currentFile.Name, "Data_", "Layout_")), Infragistics.Win.UltraWinGrid.PropertyCategories.All)
 
             ' Each export starts at row and column index 2.
             UltraGridExcelExporter1.Export(UltraGrid1, wb, 2, 2)
