@@ -4,10 +4,8 @@ Public Class Form1
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Dim strGerman As String = "DE"
-
         'Set the application's current culture
-        Application.CurrentCulture = System.Globalization.CultureInfo.CreateSpecificCulture(strGerman)
+        Application.CurrentCulture = System.Globalization.CultureInfo.CreateSpecificCulture("DE")
 
         'Change the thread of the application to German; language will be resolved
         'From the application's current culture
